@@ -107,17 +107,17 @@ Public Class MDIParent1
             SplitContainer1.Height = Me.Height
             SplitContainer1.Width = Me.Width
 
-            ' All saved values are read inside one Try. If one fails, for example when
-            ' Convert.ToBoolean gets text that is not a boolean, every value after it keeps its
-            ' previous contents.
+            ' All saved values are read inside one Try. The security values and the alternate
+            ' mobile come first: where no login detail was saved, Convert.ToBoolean gets "" and
+            ' throws, and only the values after it keep their previous contents.
             Try
-                DthUser = Sdecrypt(Application.UserAppDataRegistry.GetValue("IPADD"))
-                DthPassword = Sdecrypt(Application.UserAppDataRegistry.GetValue("PORT"))
-                DthRetryLogin = Convert.ToBoolean(Sdecrypt(Application.UserAppDataRegistry.GetValue("CHR")))
                 ObjTokenSecurity = Application.UserAppDataRegistry.GetValue("TokenSec")
                 ObjIpSecurity = Application.UserAppDataRegistry.GetValue("IPSec")
                 objToken = Application.UserAppDataRegistry.GetValue("Token")
                 AltMobileno = Application.UserAppDataRegistry.GetValue("AltMob")
+                DthUser = Sdecrypt(Application.UserAppDataRegistry.GetValue("IPADD"))
+                DthPassword = Sdecrypt(Application.UserAppDataRegistry.GetValue("PORT"))
+                DthRetryLogin = Convert.ToBoolean(Sdecrypt(Application.UserAppDataRegistry.GetValue("CHR")))
             Catch ex As Exception
 
             End Try

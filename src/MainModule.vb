@@ -100,6 +100,13 @@ Module MainModule
     Public ipList As New List(Of String)
     Public objToken As String
 
+    Sub Main()
+        Application.EnableVisualStyles()
+        Connect()
+        isRegisteredUser = New AxactiveLock1884.AxActiveLock().RegisteredUser
+        Application.Run(ObjMDI)
+    End Sub
+
     Sub Connect()
         Try
 

@@ -46,8 +46,12 @@ Public Class HttpServer
             Dim head As Byte() = Encoding.ASCII.GetBytes("HTTP/1.0 " & status & vbCrLf &
                 "Content-Type: text/plain; charset=utf-8" & vbCrLf &
                 "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
-            stream.Write(head, 0, head.Length)
-            stream.Write(body, 0, body.Length)
+            Try
+                stream.Write(head, 0, head.Length)
+                stream.Write(body, 0, body.Length)
+            Catch ex As IOException
+                ' The client has gone; there is no one left to answer.
+            End Try
         End Using
     End Sub
 End Class

@@ -109,7 +109,7 @@ Public Class MDIParent1
 
             ' All saved values are read inside one Try. The security values and the alternate
             ' mobile come first: where no login detail was saved, Convert.ToBoolean gets "" and
-            ' throws, and only the values after it keep their previous contents.
+            ' throws last, so only DthRetryLogin keeps its previous value.
             Try
                 ObjTokenSecurity = Application.UserAppDataRegistry.GetValue("TokenSec")
                 ObjIpSecurity = Application.UserAppDataRegistry.GetValue("IPSec")

@@ -310,13 +310,13 @@ Public Class MDIParent1
             Dim typ As String
             Dim hostdth As String
 
-            typ = ObjLoginUrl.Substring(0, ObjLoginUrl.IndexOf(":"))
+            typ = ObjLoginUrl.Split(":")(0)
             If typ = "http" Then
                 hostdth = ObjLoginUrl.Replace("http://", "")
-                scripttext = "go2('http://" + hostdth.Substring(0, hostdth.IndexOf("/")) + "/pages/sof/CustomerPaymentRMN.aspx');"
+                scripttext = "go2('http://" + hostdth.Split("/")(0) + "/pages/sof/CustomerPaymentRMN.aspx');"
             ElseIf typ = "https" Then
                 hostdth = ObjLoginUrl.Replace("https://", "")
-                scripttext = "go2('https://" + hostdth.Substring(0, hostdth.IndexOf("/")) + "/pages/sof/CustomerPaymentRMN.aspx');"
+                scripttext = "go2('https://" + hostdth.Split("/")(0) + "/pages/sof/CustomerPaymentRMN.aspx');"
             End If
 
             wbMain2.Document.InvokeScript("eval", New Object() {scripttext})
@@ -344,8 +344,8 @@ Public Class MDIParent1
 
     Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.Click
         Try
-            wbSunDirect.Document.All("username").SetAttribute("value", "9000000001")
-            wbSunDirect.Document.All("password").SetAttribute("value", "YOUR_PASSWORD")
+            wbSunDirect.Document.All("username").SetAttribute("value", DthUser)
+            wbSunDirect.Document.All("password").SetAttribute("value", DthPassword)
             wbSunDirect.Document.All("Submit").InvokeMember("click")
         Catch ex As Exception
 
@@ -365,8 +365,13 @@ Public Class MDIParent1
 
     Private Sub MDIParent1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
-
-            BrowsePageDth()
+            ' wbMain2's page may still be loading here; then the portal is browsed to once it
+            ' has loaded.
+            If wbMain2.ReadyState = WebBrowserReadyState.Complete Then
+                BrowsePageDth()
+            Else
+                AddHandler wbMain2.DocumentCompleted, Sub() BrowsePageDth()
+            End If
         Catch ex As Exception
             reqlog = reqlog.Insert(0, "MDI SHOWN : " & ex.Message & vbLf & ex.StackTrace & vbLf)
         End Try

@@ -25,6 +25,9 @@ Public Class MyHandler
                 Dim rchlongstr As String = ""
                 Dim rchreqstr As String = ""
                 Dim ipflag As Boolean = False
+                ' Trips back to the recharge page while waiting for the device ID field; after
+                ' the third the request goes on without it, as the other waits below do.
+                Dim GotoCnt As Integer = 0
 
                 rchlogstr = request.Url
 
@@ -56,6 +59,7 @@ Public Class MyHandler
 
                         AttemptCnt = 0
                         FlagElementFound = False
+                        GotoCnt = 0
                         Do
                             CheckComponentDth("ID")
                             Thread.Sleep(1000)
@@ -64,8 +68,9 @@ Public Class MyHandler
                                 GotoRechargeDth()
                                 Thread.Sleep(1000)
                                 AttemptCnt = 0
+                                GotoCnt += 1
                             End If
-                        Loop
+                        Loop Until GotoCnt >= 3
 
                         FlagDthRechOnGoing = True
 
@@ -129,11 +134,12 @@ Public Class MyHandler
 
 
                 If rchstr(0).ToLower = "/webautorechargerequest" Then
-                    nm = request.Query.Item("servicename")
+                    nm = If(request.Query.Item("servicename"), "")
                     If nm.ToLower = "sundirect" = True Then
 
                         AttemptCnt = 0
                         FlagElementFound = False
+                        GotoCnt = 0
                         Do
                             CheckComponentDth("ID")
                             Thread.Sleep(1000)
@@ -142,8 +148,9 @@ Public Class MyHandler
                                 GotoRechargeDth()
                                 Thread.Sleep(1000)
                                 AttemptCnt = 0
+                                GotoCnt += 1
                             End If
-                        Loop
+                        Loop Until GotoCnt >= 3
 
                         FlagDthRechOnGoing = True
 
@@ -179,7 +186,7 @@ Public Class MyHandler
                             respmsg = ClosePopupDth()
                             Thread.Sleep(2000)
 
-                            If Not respmsg.ToLower.Contains("please enter valid customer mobile number") Or respmsg.ToLower.Contains("account information not found in obrm") Then
+                            If Not (respmsg.ToLower.Contains("please enter valid customer mobile number") Or respmsg.ToLower.Contains("account information not found in obrm")) Then
                                 AttemptCnt = 0
                                 FlagElementFound = False
                                 Do
@@ -212,11 +219,12 @@ Public Class MyHandler
 
                 If rchstr(0).ToLower = "/webapirechargerequest" Then
                     Dim MydDicJSON = New Dictionary(Of String, String)()
-                    nm = request.Query.Item("servicename")
+                    nm = If(request.Query.Item("servicename"), "")
                     If nm.ToLower = "sundirect" = True Then
 
                         AttemptCnt = 0
                         FlagElementFound = False
+                        GotoCnt = 0
                         Do
                             CheckComponentDth("ID")
                             Thread.Sleep(1000)
@@ -225,8 +233,9 @@ Public Class MyHandler
                                 GotoRechargeDth()
                                 Thread.Sleep(1000)
                                 AttemptCnt = 0
+                                GotoCnt += 1
                             End If
-                        Loop
+                        Loop Until GotoCnt >= 3
 
                         FlagDthRechOnGoing = True
 
@@ -270,7 +279,7 @@ Public Class MyHandler
                             MydDicJSON.Add("RemainBalance", "NA")
                             MydDicJSON.Add("Message", respmsg)
 
-                            If Not respmsg.ToLower.Contains("please enter valid customer mobile number") Or respmsg.ToLower.Contains("account information not found in obrm") Then
+                            If Not (respmsg.ToLower.Contains("please enter valid customer mobile number") Or respmsg.ToLower.Contains("account information not found in obrm")) Then
 
                                 AttemptCnt = 0
                                 FlagElementFound = False
@@ -535,7 +544,7 @@ Public Class MyHandler
 
                 Catch ex As Exception
 
-                    If Not ex.Message.ToLower.Contains("Object reference not set to an instance of an object") Then
+                    If Not ex.Message.ToLower.Contains("object reference not set to an instance of an object") Then
                         reqlog = reqlog.Insert(0, "CHECK COMPONENT SUNDIRECT : " & ex.Message & vbLf & ex.StackTrace & vbLf)
                     Else
                         FlagRefFullPage = True
@@ -546,7 +555,7 @@ Public Class MyHandler
             End If
         Catch ex As Exception
 
-            If Not ex.Message.ToLower.Contains("Object reference not set to an instance of an object") Then
+            If Not ex.Message.ToLower.Contains("object reference not set to an instance of an object") Then
                 reqlog = reqlog.Insert(0, "CHECK COMPONENT SUNDIRECT : " & ex.Message & vbLf & ex.StackTrace & vbLf)
             Else
                 FlagRefFullPage = True
@@ -597,7 +606,7 @@ Public Class MyHandler
         Try
             If ObjMDI.InvokeRequired Then
                 Dim d As New DthCheckMessageDelegate(AddressOf CheckMessagesDth)
-                ObjMDI.BeginInvoke(d, New Object() {})
+                ObjMDI.Invoke(d, New Object() {})
             Else
 
                 Try
@@ -796,12 +805,12 @@ Public Class MyHandler
                 ObjBot = ObjMDI.wbSunDirect.Document.GetElementById("mnu_master_I0i1_")
 
 
-                If Not AriCustomer Is Nothing And AriCustomer.InnerText = "Customer Center" Then
+                If Not AriCustomer Is Nothing AndAlso AriCustomer.InnerText = "Customer Center" Then
 
                     Thread.Sleep(500)
                     AriCustomer.InvokeMember("click")
 
-                ElseIf Not ObjBot Is Nothing And ObjBot.InnerText = "Customer Center" Then
+                ElseIf Not ObjBot Is Nothing AndAlso ObjBot.InnerText = "Customer Center" Then
                     Thread.Sleep(500)
                     ObjBot.InvokeMember("click")
                 End If

@@ -30,7 +30,7 @@ Public Class frmLoginUrlSetting
         Try
             If txtLoginUrl.Text <> "" Then
 
-                ' If the file is missing, nothing is saved and the dialog stays open.
+                ' If the file is missing, nothing is saved, the dialog stays open and says so.
                 If File.Exists(MainModule.PORT_FILE) Then
                     ' Writing replaces the whole file, so the port must be written back first to
                     ' keep the URL on line two.
@@ -40,7 +40,8 @@ Public Class frmLoginUrlSetting
                     MainModule.ObjLoginUrl = txtLoginUrl.Text
                     fin.Close()
                     Me.Close()
-
+                Else
+                    MsgBox("File Not Exist", MsgBoxStyle.OkOnly, "Error")
                 End If
             Else
                 MsgBox("Please Enter Login URL...", MsgBoxStyle.OkOnly, "Error")

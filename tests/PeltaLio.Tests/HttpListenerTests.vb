@@ -53,4 +53,27 @@ Public Class HttpListenerTests
         Assert.Equal("", Ask("/unknown?token=abc"))
         Assert.StartsWith("Please Register ", Ask("/unknown?token=abc"))
     End Sub
+
+    <Fact>
+    Public Sub ARequestDuringTheKeepAliveIsAnsweredThoughThePortalPageNeverComes()
+        FlagDthRefOnGoing = True
+        Try
+            Assert.Equal("", Ask("/unknown"))
+        Finally
+            FlagDthRefOnGoing = False
+            FlagDthRechOnGoing = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PortalStepsWithNoPageGiveAFreshMessageAndAskForAFullReload()
+        Dim handler As New MyHandler()
+        respmsg = "earlier message"
+        Assert.Equal("", handler.CheckMessagesDth())
+        Ui.Run(Sub()
+                   FlagRefFullPage = False
+                   handler.CheckComponentDth("ID")
+                   Assert.True(FlagRefFullPage)
+               End Sub)
+    End Sub
 End Class

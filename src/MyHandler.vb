@@ -366,6 +366,8 @@ Public Class MyHandler
 
             Catch ex As Exception
                 reqlog = reqlog.Insert(0, "HTTPLISTENER PROCESS : " & ex.Message & vbLf & ex.StackTrace & vbLf)
+                response.Content = "Error in request processing"
+                Return True
             End Try
         End SyncLock
 

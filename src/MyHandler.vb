@@ -750,7 +750,7 @@ Public Class MyHandler
 
                 Try
 
-                    Dim hMainIeWindow As IntPtr = GetWindow(ObjMDI.Handle, 6)
+                    Dim hMainIeWindow As IntPtr = GetWindow(ObjMDI.Handle, GW_ENABLEDPOPUP)
 
                     Dim hChildList = GetChildWindowHandles(hMainIeWindow)
 
@@ -759,7 +759,7 @@ Public Class MyHandler
                         Dim hChild As IntPtr = child
 
                         If GetWindowText(hChild) = "OK" Then
-                            SendMessage(hChild, 245, 0, IntPtr.Zero)
+                            SendMessage(hChild, BM_CLICK, 0, IntPtr.Zero)
                             Exit For
 
                         End If
@@ -850,11 +850,11 @@ Public Class MyHandler
         Return sMessage
     End Function
     Private Shared Sub ClickOkButton(ByVal WindowHandle As IntPtr)
-        SendMessage(WindowHandle, 245, 0, IntPtr.Zero)
+        SendMessage(WindowHandle, BM_CLICK, 0, IntPtr.Zero)
     End Sub
     Private Sub LookForAndCloseIEPopup()
         Try
-            Dim hMainIeWindow As IntPtr = GetWindow(My.Forms.MDIParent1.Handle, 6)
+            Dim hMainIeWindow As IntPtr = GetWindow(My.Forms.MDIParent1.Handle, GW_ENABLEDPOPUP)
 
             If GetWindowText(hMainIeWindow) = "Message from webpage" Then
 

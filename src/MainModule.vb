@@ -39,7 +39,7 @@ Module MainModule
     Public Function GetWindowText(ByVal WindowHandle As IntPtr) As String
         Dim lpLength As IntPtr = SendMessageA(WindowHandle, WM_GETTEXTLENGTH, New IntPtr(0), IntPtr.Zero)
         Dim textBuf As New System.Text.StringBuilder(lpLength.ToInt32 + 1)
-        Dim lpReturn As IntPtr = SendMessageString(WindowHandle, WM_GETTEXT, lpLength.ToInt32 + 1, textBuf)
+        SendMessageString(WindowHandle, WM_GETTEXT, lpLength.ToInt32 + 1, textBuf)
         Return textBuf.ToString()
     End Function
 
@@ -152,14 +152,13 @@ Module MainModule
     End Sub
     Public Function Sencrypt(ByVal str As String) As String
         Dim Str1 As String = ""
-        Dim Str2 As String = str
         Try
-            If Not String.IsNullOrEmpty(Str2) Then
+            If Not String.IsNullOrEmpty(str) Then
 
                 Dim ms As New MemoryStream()
                 Dim CSEncrWrite As New CryptoStream(ms, encryptor, CryptoStreamMode.Write)
 
-                CSEncrWrite.Write(enc.GetBytes(Str2), 0, enc.GetByteCount(Str2))
+                CSEncrWrite.Write(enc.GetBytes(str), 0, enc.GetByteCount(str))
                 CSEncrWrite.FlushFinalBlock()
                 Str1 = Convert.ToBase64String(ms.ToArray())
                 ms.Close()
@@ -206,12 +205,10 @@ Module MainModule
         End Try
     End Function
     Public Function Add91(ByVal mobno As String) As String
-        Dim fobno As String = mobno
-        If (fobno.Length > 10) Then
-            fobno = fobno.Substring(fobno.Length - 10)
+        If (mobno.Length > 10) Then
+            mobno = mobno.Substring(mobno.Length - 10)
         End If
-        fobno = "91" & fobno
-        Return fobno
+        Return "91" & mobno
     End Function
     Public Function fileexist(ByVal f As String) As Boolean
         Dim file As New FileInfo(f)

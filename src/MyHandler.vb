@@ -31,9 +31,9 @@ Public Class MyHandler
 
                 rchlogstr = request.Url
 
-                rchlongstr = (rchlogstr.Replace("?", "="))
+                rchlongstr = rchlogstr.Replace("?", "=")
 
-                rchreqstr = (rchlongstr.Replace("&", "="))
+                rchreqstr = rchlongstr.Replace("&", "=")
 
                 'Split the request into an array because of an issue in request.url.Additionalpath
                 Dim rchstr As String() = rchreqstr.Split("=")
@@ -135,7 +135,7 @@ Public Class MyHandler
 
                 If rchstr(0).ToLower = "/webautorechargerequest" Then
                     nm = If(request.Query.Item("servicename"), "")
-                    If nm.ToLower = "sundirect" = True Then
+                    If nm.ToLower = "sundirect" Then
 
                         AttemptCnt = 0
                         FlagElementFound = False
@@ -220,7 +220,7 @@ Public Class MyHandler
                 If rchstr(0).ToLower = "/webapirechargerequest" Then
                     Dim MydDicJSON = New Dictionary(Of String, String)()
                     nm = If(request.Query.Item("servicename"), "")
-                    If nm.ToLower = "sundirect" = True Then
+                    If nm.ToLower = "sundirect" Then
 
                         AttemptCnt = 0
                         FlagElementFound = False
@@ -378,8 +378,8 @@ Public Class MyHandler
 
         For j = 0 To 3
 
-            Dim num As Integer = Math.Floor(longIP / (Math.Pow((256), (3 - j))))
-            longIP = longIP - CType(num * Math.Pow((256), (3 - j)), Long)
+            Dim num As Integer = Math.Floor(longIP / Math.Pow(256, 3 - j))
+            longIP = longIP - num * Math.Pow(256, 3 - j)
 
             If j = 0 Then
                 ip = num.ToString()
@@ -534,7 +534,7 @@ Public Class MyHandler
 
                         perrorDish = ObjMDI.wbSunDirect.Document.GetElementById("popup_alert_PW-1")
 
-                        If perrorDish.Style.ToLower.ToString.Contains("visibility: hidden") Then
+                        If perrorDish.Style.ToLower.Contains("visibility: hidden") Then
                             FlagElementFound = False
                         Else
 
@@ -568,7 +568,6 @@ Public Class MyHandler
     End Sub
     Public Sub WaitDetDishtv()
         Dim AriDetail As HtmlElement
-        Dim flagoaid As Boolean = False
 
 
         If ObjMDI.InvokeRequired Then
@@ -619,7 +618,7 @@ Public Class MyHandler
                     perrorDish = ObjMDI.wbSunDirect.Document.GetElementById("popup_alert_PW-1")
 
                     Dim visiblecase As Boolean
-                    If perrorDish.Style.ToLower.ToString.Contains("visibility: hidden") Then
+                    If perrorDish.Style.ToLower.Contains("visibility: hidden") Then
                         visiblecase = True
                     Else
                         visiblecase = False
@@ -784,7 +783,6 @@ Public Class MyHandler
         Dim perrorref As HtmlElement
         Dim AriCustomer As HtmlElement
         Dim ObjBot As HtmlElement
-        Dim flagoaid As Boolean = False
 
 
         If ObjMDI.InvokeRequired Then
@@ -795,7 +793,7 @@ Public Class MyHandler
             Try
                 perrorref = ObjMDI.wbSunDirect.Document.GetElementById("ASPxLoadingPanel1")
                 If Not perrorref Is Nothing Then
-                    If perrorref.Style.ToLower.ToString.Contains("display: none") Then
+                    If perrorref.Style.ToLower.Contains("display: none") Then
 
                     Else
                         FlagRefFullPage = True
@@ -838,7 +836,7 @@ Public Class MyHandler
             For Each child As IntPtr In hChildList
                 Dim hChild As IntPtr = child
 
-                If GetWindowText(hChild).ToString <> "" Or GetWindowText(hChild).ToLower = "ok" Then
+                If GetWindowText(hChild) <> "" Or GetWindowText(hChild).ToLower = "ok" Then
 
                     sMessage = GetWindowText(hChild)
 

@@ -218,7 +218,7 @@ Public Class MyHandler
                 End If
 
                 If rchstr(0).ToLower = "/webapirechargerequest" Then
-                    Dim MydDicJSON = New Dictionary(Of String, String)()
+                    Dim replyFields = New Dictionary(Of String, String)()
                     nm = If(request.Query.Item("servicename"), "")
                     If nm.ToLower = "sundirect" Then
 
@@ -249,11 +249,11 @@ Public Class MyHandler
                         respmsg = CheckMessagesDth()
 
                         Thread.Sleep(2000)
-                        MydDicJSON.Clear()
-                        MydDicJSON.Add("Status", "FAILED")
-                        MydDicJSON.Add("TXID", "NA")
-                        MydDicJSON.Add("RemainBalance", "NA")
-                        MydDicJSON.Add("Message", respmsg)
+                        replyFields.Clear()
+                        replyFields.Add("Status", "FAILED")
+                        replyFields.Add("TXID", "NA")
+                        replyFields.Add("RemainBalance", "NA")
+                        replyFields.Add("Message", respmsg)
                         If respmsg = "" Then
                             Do
                                 CheckComponentDth("label")
@@ -273,11 +273,11 @@ Public Class MyHandler
 
                             respmsg = ClosePopupDth()
                             Thread.Sleep(2000)
-                            MydDicJSON.Clear()
-                            MydDicJSON.Add("Status", "FAILED")
-                            MydDicJSON.Add("TXID", "NA")
-                            MydDicJSON.Add("RemainBalance", "NA")
-                            MydDicJSON.Add("Message", respmsg)
+                            replyFields.Clear()
+                            replyFields.Add("Status", "FAILED")
+                            replyFields.Add("TXID", "NA")
+                            replyFields.Add("RemainBalance", "NA")
+                            replyFields.Add("Message", respmsg)
 
                             If Not (respmsg.ToLower.Contains("please enter valid customer mobile number") Or respmsg.ToLower.Contains("account information not found in obrm")) Then
 
@@ -293,49 +293,49 @@ Public Class MyHandler
                                 Thread.Sleep(2000)
                                 response.Content = respmsg.Trim
 
-                                Dim rrg As String = checkRegex(respmsg.Trim)
+                                Dim regexStatus As String = checkRegex(respmsg.Trim)
 
-                                Dim resparr As String() = rrg.Trim.Split(" ")
+                                Dim resparr As String() = regexStatus.Trim.Split(" ")
 
                                 If resparr(0) = "Success" Then
                                     Try
-                                        MydDicJSON.Clear()
-                                        MydDicJSON.Add("Status", "SUCCESS")
-                                        MydDicJSON.Add("CustomerName", resparr(1))
-                                        MydDicJSON.Add("CustomerID", rchmob)
-                                        MydDicJSON.Add("Amount", rchamt)
-                                        MydDicJSON.Add("RemainBalance", resparr(4))
-                                        MydDicJSON.Add("TXID", resparr(5))
-                                        MydDicJSON.Add("Operator", "SunDirect")
-                                        MydDicJSON.Add("Message", respmsg)
+                                        replyFields.Clear()
+                                        replyFields.Add("Status", "SUCCESS")
+                                        replyFields.Add("CustomerName", resparr(1))
+                                        replyFields.Add("CustomerID", rchmob)
+                                        replyFields.Add("Amount", rchamt)
+                                        replyFields.Add("RemainBalance", resparr(4))
+                                        replyFields.Add("TXID", resparr(5))
+                                        replyFields.Add("Operator", "SunDirect")
+                                        replyFields.Add("Message", respmsg)
                                     Catch ex As Exception
 
                                     End Try
                                 ElseIf resparr(0) = "Fail" Then
                                     Try
-                                        MydDicJSON.Clear()
-                                        MydDicJSON.Add("Status", "FAILED")
-                                        MydDicJSON.Add("CustomerName", resparr(1))
-                                        MydDicJSON.Add("CustomerID", rchmob)
-                                        MydDicJSON.Add("Amount", rchamt)
-                                        MydDicJSON.Add("RemainBalance", resparr(4))
-                                        MydDicJSON.Add("TXID", resparr(5))
-                                        MydDicJSON.Add("Operator", "SunDirect")
-                                        MydDicJSON.Add("Message", respmsg)
+                                        replyFields.Clear()
+                                        replyFields.Add("Status", "FAILED")
+                                        replyFields.Add("CustomerName", resparr(1))
+                                        replyFields.Add("CustomerID", rchmob)
+                                        replyFields.Add("Amount", rchamt)
+                                        replyFields.Add("RemainBalance", resparr(4))
+                                        replyFields.Add("TXID", resparr(5))
+                                        replyFields.Add("Operator", "SunDirect")
+                                        replyFields.Add("Message", respmsg)
                                     Catch ex As Exception
 
                                     End Try
                                 Else
                                     Try
-                                        MydDicJSON.Clear()
-                                        MydDicJSON.Add("Status", "PENDING")
-                                        MydDicJSON.Add("CustomerName", "NA")
-                                        MydDicJSON.Add("CustomerID", rchmob)
-                                        MydDicJSON.Add("Amount", rchamt)
-                                        MydDicJSON.Add("RemainBalance", "NA")
-                                        MydDicJSON.Add("TXID", "NA")
-                                        MydDicJSON.Add("Operator", "SunDirect")
-                                        MydDicJSON.Add("Message", respmsg)
+                                        replyFields.Clear()
+                                        replyFields.Add("Status", "PENDING")
+                                        replyFields.Add("CustomerName", "NA")
+                                        replyFields.Add("CustomerID", rchmob)
+                                        replyFields.Add("Amount", rchamt)
+                                        replyFields.Add("RemainBalance", "NA")
+                                        replyFields.Add("TXID", "NA")
+                                        replyFields.Add("Operator", "SunDirect")
+                                        replyFields.Add("Message", respmsg)
 
                                     Catch ex As Exception
 
@@ -346,7 +346,7 @@ Public Class MyHandler
                         Thread.Sleep(2000)
 
 
-                        respmsg = Newtonsoft.Json.JsonConvert.SerializeObject(MydDicJSON, Newtonsoft.Json.Formatting.Indented)
+                        respmsg = Newtonsoft.Json.JsonConvert.SerializeObject(replyFields, Newtonsoft.Json.Formatting.Indented)
                         response.Content = respmsg
 
                         reqlog = reqlog.Insert(0, "RESPONSE SUNDIRECT : " & respmsg & vbLf)
@@ -395,7 +395,7 @@ Public Class MyHandler
     End Function
     Private Delegate Sub DthFillValuesModeDelegate(ByVal mode As String)
     Public Sub FillValuesModeDishtv(mode As String)
-        Dim eletest As HtmlElement
+        Dim paymentTypeList As HtmlElement
 
         Try
             If ObjMDI.InvokeRequired Then
@@ -406,13 +406,13 @@ Public Class MyHandler
                 Try
 
 
-                    eletest = ObjMDI.wbSunDirect.Document.GetElementById("CphPageMiddle_ddlPaymentType")
-                    If eletest.GetElementsByTagName("option")(0).InnerText = "Recharge" And mode.ToLower = "rr" Then
-                        eletest.GetElementsByTagName("option")(0).SetAttribute("selected", "true")
-                        eletest.RaiseEvent("onchange")
-                    ElseIf eletest.GetElementsByTagName("option")(1).InnerText = "Activation" And mode.ToLower = "act" Then
-                        eletest.GetElementsByTagName("option")(1).SetAttribute("selected", "true")
-                        eletest.RaiseEvent("onchange")
+                    paymentTypeList = ObjMDI.wbSunDirect.Document.GetElementById("CphPageMiddle_ddlPaymentType")
+                    If paymentTypeList.GetElementsByTagName("option")(0).InnerText = "Recharge" And mode.ToLower = "rr" Then
+                        paymentTypeList.GetElementsByTagName("option")(0).SetAttribute("selected", "true")
+                        paymentTypeList.RaiseEvent("onchange")
+                    ElseIf paymentTypeList.GetElementsByTagName("option")(1).InnerText = "Activation" And mode.ToLower = "act" Then
+                        paymentTypeList.GetElementsByTagName("option")(1).SetAttribute("selected", "true")
+                        paymentTypeList.RaiseEvent("onchange")
                     End If
 
                 Catch ex As Exception
@@ -487,9 +487,9 @@ Public Class MyHandler
     End Sub
     Private Delegate Sub DthWaitDetailDelegate(ByVal ctrl_name As String)
     Public Sub CheckComponentDth(ByVal ctrl_name As String)
-        Dim AriDetail As HtmlElement
+        Dim labelDetail As HtmlElement
         Dim textboxDetail As HtmlElement
-        Dim perrorDish As HtmlElement
+        Dim alertPopup As HtmlElement
         Try
             FlagElementFound = False
             If ObjMDI.InvokeRequired Then
@@ -505,9 +505,9 @@ Public Class MyHandler
                     If ctrl_name = "label" Then
 
 
-                        AriDetail = ObjMDI.wbSunDirect.Document.All("lblCRID")
+                        labelDetail = ObjMDI.wbSunDirect.Document.All("lblCRID")
 
-                        If AriDetail.InnerText = "" Then
+                        If labelDetail.InnerText = "" Then
                             'wait
                         Else
 
@@ -532,9 +532,9 @@ Public Class MyHandler
 
                     ElseIf ctrl_name = "table" Then
 
-                        perrorDish = ObjMDI.wbSunDirect.Document.GetElementById("popup_alert_PW-1")
+                        alertPopup = ObjMDI.wbSunDirect.Document.GetElementById("popup_alert_PW-1")
 
-                        If perrorDish.Style.ToLower.Contains("visibility: hidden") Then
+                        If alertPopup.Style.ToLower.Contains("visibility: hidden") Then
                             FlagElementFound = False
                         Else
 
@@ -567,7 +567,7 @@ Public Class MyHandler
 
     End Sub
     Public Sub WaitDetDishtv()
-        Dim AriDetail As HtmlElement
+        Dim cardNoRow As HtmlElement
 
 
         If ObjMDI.InvokeRequired Then
@@ -580,9 +580,9 @@ Public Class MyHandler
 
                 For i = 0 To 10
 
-                    AriDetail = ObjMDI.wbSunDirect.Document.All("CphPageMiddle_trVCNO")
+                    cardNoRow = ObjMDI.wbSunDirect.Document.All("CphPageMiddle_trVCNO")
 
-                    If Not AriDetail Is Nothing Then
+                    If Not cardNoRow Is Nothing Then
 
                         Thread.Sleep(1000)
                         Exit Sub
@@ -601,8 +601,8 @@ Public Class MyHandler
     End Sub
     Private Delegate Sub DthCheckMessageDelegate()
     Function CheckMessagesDth()
-        Dim perrorDish As HtmlElement
-        Dim ribbon As HtmlElement
+        Dim alertPopup As HtmlElement
+        Dim alertClose As HtmlElement
 
         Try
             If ObjMDI.InvokeRequired Then
@@ -615,10 +615,10 @@ Public Class MyHandler
 
                     respmsg = ""
 
-                    perrorDish = ObjMDI.wbSunDirect.Document.GetElementById("popup_alert_PW-1")
+                    alertPopup = ObjMDI.wbSunDirect.Document.GetElementById("popup_alert_PW-1")
 
                     Dim visiblecase As Boolean
-                    If perrorDish.Style.ToLower.Contains("visibility: hidden") Then
+                    If alertPopup.Style.ToLower.Contains("visibility: hidden") Then
                         visiblecase = True
                     Else
                         visiblecase = False
@@ -630,8 +630,8 @@ Public Class MyHandler
 
                         Thread.Sleep(500)
 
-                        ribbon = ObjMDI.wbSunDirect.Document.GetElementById("popup_alert_HCB-1Img")
-                        ribbon.InvokeMember("click")
+                        alertClose = ObjMDI.wbSunDirect.Document.GetElementById("popup_alert_HCB-1Img")
+                        alertClose.InvokeMember("click")
 
                     End If
 
@@ -678,7 +678,7 @@ Public Class MyHandler
     Private Delegate Sub DthCheckCustMobileDelegate(ByVal mobno As String)
     Public Sub CheckCustMobileDth(ByVal mobno As String)
         Dim textboxDetail As HtmlElement
-        Dim presetDish As String
+        Dim presetMobile As String
 
         Try
             If ObjMDI.InvokeRequired Then
@@ -690,8 +690,8 @@ Public Class MyHandler
 
 
                     textboxDetail = ObjMDI.wbSunDirect.Document.GetElementById("txtcustnewnumber")
-                    presetDish = textboxDetail.GetAttribute("value")
-                    If presetDish = "" Then
+                    presetMobile = textboxDetail.GetAttribute("value")
+                    If presetMobile = "" Then
                         ObjMDI.wbSunDirect.Document.GetElementById("txtcustnewnumber").SetAttribute("value", mobno)
                         Thread.Sleep(500)
                     End If
@@ -780,9 +780,9 @@ Public Class MyHandler
     End Function
     Private Delegate Sub DthGotoRechargeDelegate()
     Public Sub GotoRechargeDth()
-        Dim perrorref As HtmlElement
-        Dim AriCustomer As HtmlElement
-        Dim ObjBot As HtmlElement
+        Dim loadingPanel As HtmlElement
+        Dim firstMenuEntry As HtmlElement
+        Dim secondMenuEntry As HtmlElement
 
 
         If ObjMDI.InvokeRequired Then
@@ -791,9 +791,9 @@ Public Class MyHandler
         Else
 
             Try
-                perrorref = ObjMDI.wbSunDirect.Document.GetElementById("ASPxLoadingPanel1")
-                If Not perrorref Is Nothing Then
-                    If perrorref.Style.ToLower.Contains("display: none") Then
+                loadingPanel = ObjMDI.wbSunDirect.Document.GetElementById("ASPxLoadingPanel1")
+                If Not loadingPanel Is Nothing Then
+                    If loadingPanel.Style.ToLower.Contains("display: none") Then
 
                     Else
                         FlagRefFullPage = True
@@ -801,22 +801,22 @@ Public Class MyHandler
 
                 End If
 
-                AriCustomer = ObjMDI.wbSunDirect.Document.GetElementById("mnu_master_I0i0_")
-                ObjBot = ObjMDI.wbSunDirect.Document.GetElementById("mnu_master_I0i1_")
+                firstMenuEntry = ObjMDI.wbSunDirect.Document.GetElementById("mnu_master_I0i0_")
+                secondMenuEntry = ObjMDI.wbSunDirect.Document.GetElementById("mnu_master_I0i1_")
 
 
-                If Not AriCustomer Is Nothing AndAlso AriCustomer.InnerText = "Customer Center" Then
+                If Not firstMenuEntry Is Nothing AndAlso firstMenuEntry.InnerText = "Customer Center" Then
 
                     Thread.Sleep(500)
-                    AriCustomer.InvokeMember("click")
+                    firstMenuEntry.InvokeMember("click")
 
-                ElseIf Not ObjBot Is Nothing AndAlso ObjBot.InnerText = "Customer Center" Then
+                ElseIf Not secondMenuEntry Is Nothing AndAlso secondMenuEntry.InnerText = "Customer Center" Then
                     Thread.Sleep(500)
-                    ObjBot.InvokeMember("click")
+                    secondMenuEntry.InvokeMember("click")
                 End If
-                Dim ObjDther As HtmlElement
-                ObjDther = ObjMDI.wbSunDirect.Document.GetElementById("txtdeviceid")
-                If Not ObjDther Is Nothing Then
+                Dim deviceIdBox As HtmlElement
+                deviceIdBox = ObjMDI.wbSunDirect.Document.GetElementById("txtdeviceid")
+                If Not deviceIdBox Is Nothing Then
                     Thread.Sleep(1000)
                     ObjMDI.wbSunDirect.Document.GetElementById("txtdeviceid").SetAttribute("value", "")
                     ObjMDI.wbSunDirect.Document.GetElementById("txttopamount").SetAttribute("value", "")

@@ -20,7 +20,7 @@ Module MainModule
     <DllImport("User32.dll", EntryPoint:="SendMessage", CharSet:=CharSet.Auto)>
     Public Function SendMessageString(ByVal hwnd As IntPtr, ByVal wMsg As Int32, ByVal wparam As Int32, ByVal lparam As System.Text.StringBuilder) As IntPtr
     End Function
-    Public GNo As String
+    Public RequestLock As String
     Public Function GetChildWindowHandles(ByVal ParentWindowHandle As IntPtr) As System.Collections.ArrayList
         Dim list As New System.Collections.ArrayList()
         Dim childHandle As IntPtr = GetChildWindowHandle(ParentWindowHandle)
@@ -139,7 +139,7 @@ Module MainModule
 
             readIPFromFile()
             
-            GNo = New String("2")
+            RequestLock = New String("2")
              
             symmetricKey.Mode = CipherMode.CBC
             enc = New UTF8Encoding

@@ -13,7 +13,7 @@ Public Class MyHandler
 
 
 
-        SyncLock GNo
+        SyncLock RequestLock
             Try
                 Dim nm As String = ""
                 Dim rchmob As String = ""

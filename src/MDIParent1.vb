@@ -287,7 +287,6 @@ Public Class MDIParent1
         Try
             Thread.Sleep(300)
             Dim scripttext As String
-            scripttext = ""
 
             ' ObjLoginUrl is placed inside a single-quoted script literal, so it must not contain
             ' a quote or backslash.
@@ -545,7 +544,7 @@ Public Class MDIParent1
 
     Private Sub SecuritySettingsTool_Click(sender As Object, e As EventArgs) Handles SecuritySettingsTool.Click
         If (Not IsNothing(objSecuritySettings)) Then
-            If Not objSecuritySettings.isdisposed Then
+            If Not objSecuritySettings.IsDisposed Then
                 objSecuritySettings.Show()
                 objSecuritySettings.BringToFront()
             Else
@@ -561,7 +560,7 @@ Public Class MDIParent1
 
     Private Sub OtherTool_Click(sender As Object, e As EventArgs) Handles OtherTool.Click
         If (Not IsNothing(objOtherSettings)) Then
-            If Not objOtherSettings.isdisposed Then
+            If Not objOtherSettings.IsDisposed Then
                 objOtherSettings.Show()
                 objOtherSettings.BringToFront()
             Else
